@@ -79,6 +79,7 @@ Public Class Description
 
         ScreenWidth = TextRenderer.MeasureText(Descstr, Descfont).Width
         ScreenHeight = TextRenderer.MeasureText(Descstr, Descfont).Height
+        Descfont.Dispose()
         ' +40 gives the label's 20 px margin on each side; +90 leaves room below the text for the
         ' buttons placed 50 px above the bottom.
         Me.ClientSize = New Size(ScreenWidth + 40, ScreenHeight + 90)
